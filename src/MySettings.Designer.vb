@@ -42,4 +42,13 @@ Partial Friend NotInheritable Class MySettings
         End Get
     End Property
 End Class
+
+<Global.Microsoft.VisualBasic.HideModuleNameAttribute()> _
+Friend Module MySettingsProperty
+    Friend ReadOnly Property Settings() As Global.My.MySettings
+        Get
+            Return Global.My.MySettings.Default
+        End Get
+    End Property
+End Module
 End Namespace
